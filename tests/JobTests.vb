@@ -49,17 +49,26 @@ Public Class JobTests
     End Sub
 
     ' Types the path into the file dialog that SAVE opens and clicks its Save button.
-    Private Shared Sub SaveAs(shot As Screenshot, path As String)
+    ' Returns whether a message with an OK button came up after that; it is closed with OK.
+    Private Shared Function SaveAs(shot As Screenshot, path As String) As Boolean
+        Dim answered = False, warned = False
         Dim answer As New Timer With {.Interval = 200, .Enabled = True}
         AddHandler answer.Tick,
             Sub()
                 For Each dialog As Form In Application.OpenForms
                     If TypeOf dialog Is Screenshot Then Continue For
                     Dim controls = Flatten(dialog)
+                    If answered Then
+                        Dim ok = controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text = "OK")
+                        If ok Is Nothing Then Continue For
+                        warned = True
+                        ok.PerformClick()
+                        Return
+                    End If
                     Dim name = controls.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.Text = "Save as...")
                     Dim save = controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Save")
                     If name Is Nothing OrElse save Is Nothing Then Continue For
-                    answer.Dispose()
+                    answered = True
                     name.Text = path
                     save.PerformClick()
                     Return
@@ -67,24 +76,25 @@ Public Class JobTests
             End Sub
         shot.Button2.PerformClick()
         answer.Dispose()
-    End Sub
+        Return warned
+    End Function
 
     Private Shared Function Flatten(parent As Control) As IEnumerable(Of Control)
         Return parent.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(Flatten(c)))
     End Function
 
     <Fact>
-    Public Sub SaveWritesTheCaptureAsJpegAndNothingBeforeOne()
+    Public Sub SaveWritesTheCaptureAsJpegAndWarnsBeforeOne()
         Dim shot = Forms.Screenshot
         shot.Show()
         Dim path = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString() & ".jpeg")
 
-        SaveAs(shot, path)
+        Assert.True(SaveAs(shot, path))
         Assert.False(File.Exists(path))
         Assert.True(shot.Visible)
 
         shot.PictureBox1.Image = New Bitmap(64, 48)
-        SaveAs(shot, path)
+        Assert.False(SaveAs(shot, path))
         Using written = Image.FromFile(path)
             Assert.Equal(ImageFormat.Jpeg.Guid, written.RawFormat.Guid)
             Assert.Equal(New Size(64, 48), written.Size)
